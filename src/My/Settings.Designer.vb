@@ -42,6 +42,30 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Nie")>  _
+        Public Property Blokada() As String
+            Get
+                Return CType(Me("Blokada"),String)
+            End Get
+            Set
+                Me("Blokada") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public Property Haslo() As String
+            Get
+                Return CType(Me("Haslo"),String)
+            End Get
+            Set
+                Me("Haslo") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
