@@ -1368,9 +1368,7 @@ namespace @lock
             {
                 comboBoxForFittingCmd1.Items.Add(key1);
             }
-            // Note this reads key "comboBoxForFittingCmd1" while the handler saves
-            // "ComboBoxForFittingCmd1". Keys are compared exactly.
-            string comSelect1 = config_get("comboBoxForFittingCmd1");
+            string comSelect1 = config_get("ComboBoxForFittingCmd1");
             if (comSelect1 != null && comSelect1 != "")
             {
                 comboBoxForFittingCmd1.SelectedIndex = comboBoxForFittingCmd1.FindString(comSelect1);
@@ -1987,8 +1985,8 @@ namespace @lock
                         my_SetNotify("下线");
                     break;
                 case (byte)0x41:
-                    // Passes size 0, so no bytes are copied in the parser.
-                    tuya_ble_dp_parser(buf, 0);
+                    // The DP bytes after the sub-type: dp id, type, length, value.
+                    tuya_ble_dp_parser(buf.Skip(1).ToArray(), 0);
                     break;
                 default:
                     break;
