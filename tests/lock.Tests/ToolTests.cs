@@ -85,6 +85,32 @@ namespace @lock.Tests
         }
 
         [Fact]
+        public void ToolBoxAndLogFolderStartTheirPrograms()
+        {
+            foreach (string program in new[] { "calc.exe ", "notepad.exe ", "Explorer.exe" })
+            {
+                File.WriteAllText(program, "#!/bin/sh\necho \"$(basename \"$0\")|$*\" >> started.txt\n");
+                System.Diagnostics.Process.Start("chmod", "+x \"" + Path.GetFullPath(program) + "\"").WaitForExit();
+            }
+            string path = System.Environment.GetEnvironmentVariable("PATH");
+            System.Environment.SetEnvironmentVariable("PATH", Folder + ":" + path);
+            try
+            {
+                var form = ShowMainForm();
+                Get<ToolStripMenuItem>(form, "ToolStripMenuItemForCalculater").PerformClick();
+                Get<ToolStripMenuItem>(form, "ToolStripMenuItemForNote").PerformClick();
+                Get<ToolStripMenuItem>(form, "ToolStripMenuItemForOpenLogDirection").PerformClick();
+                WaitFor(() => File.Exists("started.txt") && File.ReadAllLines("started.txt").Length == 3);
+                Assert.Equal(new[] { "Explorer.exe|/e,/select,Log.txt", "calc.exe |", "notepad.exe |" }, File.ReadAllLines("started.txt").OrderBy(line => line[0]));
+                Assert.True(File.Exists("Log.txt"));
+            }
+            finally
+            {
+                System.Environment.SetEnvironmentVariable("PATH", path);
+            }
+        }
+
+        [Fact]
         public void SettingsAreSavedAndRestoredAtStart()
         {
             var first = ShowMainForm();
