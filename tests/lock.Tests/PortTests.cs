@@ -58,7 +58,9 @@ namespace @lock.Tests
             Get<Button>(form, "buttonForSendData").PerformClick();
             Assert.Equal(new[] { "请先打开串口！" }, Messages);
 
-            WaitFor(() => Get<ToolStripStatusLabel>(form, "toolStripStatusLabelForCurrentTime").Text.StartsWith(" Now："));
+            ToolStripStatusLabel clock = Get<ToolStripStatusLabel>(form, "toolStripStatusLabelForCurrentTime");
+            string closedAt = clock.Text;
+            WaitFor(() => clock.Text != closedAt);
             button.PerformClick();
             Assert.True(PortIsOpen(form));
             Assert.Equal("关闭串口", button.Text);
