@@ -24,7 +24,7 @@ namespace System.IO.Ports
 
     public class SerialPort : Component
     {
-        [DllImport("libc", SetLastError = true)] static extern int open(string path, int flags);
+        [DllImport("libc")] static extern int open(string path, int flags);
         [DllImport("libc")] static extern int close(int fd);
         [DllImport("libc")] static extern IntPtr read(int fd, byte[] buf, IntPtr count);
         [DllImport("libc")] static extern IntPtr write(int fd, byte[] buf, IntPtr count);
@@ -97,14 +97,12 @@ namespace System.IO.Ports
         public void Write(byte[] buffer, int offset, int count)
         {
             if (!IsOpen) throw new InvalidOperationException("The port is closed.");
-            byte[] data = new byte[count];
-            Array.Copy(buffer, offset, data, 0, count);
-            for (int done = 0; done < count; )
+            byte[] rest = buffer.Skip(offset).Take(count).ToArray();
+            while (rest.Length > 0)
             {
-                byte[] rest = data.Skip(done).ToArray();
                 int n = (int)write(fd, rest, (IntPtr)rest.Length);
                 if (n < 0) throw new IOException("Writing to " + PortName + " failed.");
-                done += n;
+                rest = rest.Skip(n).ToArray();
             }
         }
 

@@ -1,3 +1,10 @@
+Friend Module ControlEvents
+    ' Raises a control's event the way Windows Forms does, through its protected On... method.
+    Sub Raise(control As Control, eventMethod As String, e As EventArgs)
+        GetType(Control).GetMethod(eventMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+End Module
+
 Public Class Form2Tests
     Private Shared Function ShowForm2(oldPassword As String, newPassword As String, repeat As String) As Mouse_lock.Form2
         Dim dialog As New Mouse_lock.Form2()
@@ -17,7 +24,7 @@ Public Class Form2Tests
         Assert.True(first.IsDisposed)
 
         Dim second = ShowForm2("abc", "xyz", "xyz")
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(second.TextBox3, {New KeyEventArgs(Keys.Enter)})
+        Raise(second.TextBox3, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.Equal("xyz", Global.My.Settings.Haslo)
         Assert.True(second.IsDisposed)
     End Sub
@@ -39,10 +46,6 @@ Public Class Form2Tests
 End Class
 
 Public Class NotificatorTests
-    Private Shared Sub Raise(control As Control, eventMethod As String, e As EventArgs)
-        GetType(Control).GetMethod(eventMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
-    End Sub
-
     <Fact>
     Public Sub FadesInToFullOpacityThenStopsItsTimer()
         Dim notice As New NorvoVel.notificator()
