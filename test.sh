@@ -19,12 +19,15 @@ done
 # The runner goes beside each test assembly: the program's config and message.wav live there.
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472"
 export PATH="$PWD/stubs/bin:$PATH"
+# The tests save their settings (user.config) under a HOME of their own, not the caller's.
+home=$(mktemp -d)
+trap 'rm -rf "$home"' EXIT
 status=0
 : > tests/results.txt
 for tests in tests/App.Tests/bin/Debug/net48/App.Tests.dll tests/lock.Tests/bin/Debug/net48/lock.Tests.dll; do
   folder=$(dirname "$tests")
   cp "$runner"/* "$folder"/
-  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$folder/xunit.console.exe" "$tests" -noappdomain -parallel none 2>&1 \
+  HOME="$home" xvfb-run -a -s "-screen 0 1280x1024x24" mono "$folder/xunit.console.exe" "$tests" -noappdomain -parallel none 2>&1 \
     | grep -v '^ALSA lib' | tee -a tests/results.txt || status=1
 done
 grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*' tests/results.txt \

@@ -4,6 +4,7 @@ Public Class Form2
         If TextBox1.Text = My.Settings.Haslo Then
             If TextBox2.Text = TextBox3.Text Then
                 My.Settings.Haslo = TextBox3.Text
+                My.Settings.Save()
                 Me.Close()
             Else
                 MsgBox("The password doesn't match")
@@ -18,6 +19,7 @@ Public Class Form2
             If TextBox1.Text = My.Settings.Haslo Then
                 If TextBox2.Text = TextBox3.Text Then
                     My.Settings.Haslo = TextBox3.Text
+                    My.Settings.Save()
                     Me.Close()
                 Else
                     MsgBox("The password doesn't match")

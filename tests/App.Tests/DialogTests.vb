@@ -16,15 +16,17 @@ Public Class Form2Tests
     End Function
 
     <Fact>
-    Public Sub FirstPasswordIsSetAndThenAskedForAsTheOldOne()
+    Public Sub FirstPasswordIsSavedAndThenAskedForAsTheOldOne()
         Global.My.Settings.Haslo = ""
         Dim first = ShowForm2("", "abc", "abc")
         first.Button1.PerformClick()
+        Global.My.Settings.Reload()
         Assert.Equal("abc", Global.My.Settings.Haslo)
         Assert.True(first.IsDisposed)
 
         Dim second = ShowForm2("abc", "xyz", "xyz")
         Raise(second.TextBox3, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Global.My.Settings.Reload()
         Assert.Equal("xyz", Global.My.Settings.Haslo)
         Assert.True(second.IsDisposed)
     End Sub
