@@ -41,6 +41,7 @@ namespace System.IO.Ports
         int fd = -1;
         int generation;
         bool pending, raising;
+        StopBits stopBits;
 
         public SerialPort() { PortName = "COM1"; BaudRate = 9600; DataBits = 8; StopBits = StopBits.One; }
         public SerialPort(IContainer container) : this() { container.Add(this); }
@@ -50,7 +51,12 @@ namespace System.IO.Ports
         public string PortName { get; set; }
         public int BaudRate { get; set; }
         public int DataBits { get; set; }
-        public StopBits StopBits { get; set; }
+        /// <summary>Rejects StopBits.None, as the real port does.</summary>
+        public StopBits StopBits
+        {
+            get { return stopBits; }
+            set { if (value == StopBits.None) throw new ArgumentOutOfRangeException("StopBits"); stopBits = value; }
+        }
         public Parity Parity { get; set; }
         public bool IsOpen { get { return fd >= 0; } }
         public int BytesToRead { get { lock (sync) return received.Count; } }

@@ -8,6 +8,7 @@ using System.Linq;
 using System.Media;
 using System.Speech.Synthesis;
 using System.Threading;
+using System.Threading.Tasks;
 using System.Drawing;
 using System.Windows.Forms;
 using System.Management;
@@ -219,17 +220,16 @@ namespace @lock
         private void MainForm_Load(object sender, EventArgs e)
         {
             // my_Init runs first so that the port name is known before com_Open reads
-            // comboBoxForComSelect.Text.
+            // comboBoxForComSelect.Text, and config_init before it so that the port opens with the
+            // saved baud rate, stop bits, parity and data bits.
             my_Init();
+            config_init();
             com_Open();
 
             // Filling the command tables sets comboBoxForCmd1.SelectedIndex. That fires the
             // cascade handlers, so textAndCmd and txCmd2 must be filled before the index is set.
             txCmd_init();
             txFittingCmd_init();
-            // Runs after com_Open, so baud rate, stop bits, parity and data bits loaded from
-            // config apply only the next time the port is opened.
-            config_init();
 
             comboBoxForTransSelect.SelectedIndex = 0;
             // Overrides the designer default of tab 0.
@@ -613,13 +613,19 @@ namespace @lock
         }
         private void ButtonForSetVersion_Click(object sender, EventArgs e)
         {
-            // Expects "major.minor". Without a dot, index [1] throws.
+            // Expects "major.minor". Without a dot, the minor part is 0.
             string[] fvers = textBoxForSetFver.Text.Split('.');
             string[] hvers = textBoxForSetHver.Text.Split('.');
+            int number;
+            if (!fvers.Concat(hvers).All(part => int.TryParse(part, out number)))
+            {
+                MessageBox.Show("版本号必须是数字！");
+                return;
+            }
             int f_ver0_value = FormatConvert.StringToInt(fvers[0]);
-            int f_ver1_value = FormatConvert.StringToInt(fvers[1]);
+            int f_ver1_value = fvers.Length > 1 ? FormatConvert.StringToInt(fvers[1]) : 0;
             int h_ver0_value = FormatConvert.StringToInt(hvers[0]);
-            int h_ver1_value = FormatConvert.StringToInt(hvers[1]);
+            int h_ver1_value = hvers.Length > 1 ? FormatConvert.StringToInt(hvers[1]) : 0;
             // Payload layout is 00 00 fmaj fmin 00 00 hmaj hmin. Each part is truncated to one
             // byte; for example "1.2"/"3.4" gives 00 00 01 02 00 00 03 04.
             byte[] buf = new byte[8];
@@ -637,7 +643,12 @@ namespace @lock
         {
             // Sent as two bytes big-endian. For example 1000 becomes 03 E8; values above 65535
             // lose their high bits.
-            int interval = FormatConvert.StringToInt(textBoxForSetAdvInterval.Text);
+            int interval;
+            if (!int.TryParse(textBoxForSetAdvInterval.Text, out interval))
+            {
+                MessageBox.Show("间隔必须是数字！");
+                return;
+            }
             byte[] buf = new byte[2];
             buf[0] = (byte)((interval>>8) & 0xff);
             buf[1] = (byte)((interval>>0) & 0xff);
@@ -645,7 +656,12 @@ namespace @lock
         }
         private void ButtonForSetConnInterval_Click(object sender, EventArgs e)
         {
-            int interval = FormatConvert.StringToInt(textBoxForSetConnInterval.Text);
+            int interval;
+            if (!int.TryParse(textBoxForSetConnInterval.Text, out interval))
+            {
+                MessageBox.Show("间隔必须是数字！");
+                return;
+            }
             byte[] buf = new byte[2];
             buf[0] = (byte)((interval >> 8) & 0xff);
             buf[1] = (byte)((interval >> 0) & 0xff);
@@ -809,8 +825,12 @@ namespace @lock
                 {
                     int uint_led_value;
                     byte[] buf1 = new byte[1];
-                    // Non-numeric input throws. The count is truncated to one byte.
-                    uint_led_value = Convert.ToInt32(comboBoxForCmd3.Text);
+                    // The count is truncated to one byte.
+                    if (!int.TryParse(comboBoxForCmd3.Text, out uint_led_value))
+                    {
+                        MessageBox.Show("录入次数必须是数字！");
+                        return;
+                    }
                     buf1[0] = (byte)uint_led_value;
                     txStr3 = FormatConvert.BytesToHexString(buf1);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
@@ -874,7 +894,11 @@ namespace @lock
                 {
                     int uint_led_value;
                     byte[] buf1 = new byte[1];
-                    uint_led_value = Convert.ToInt32(comboBoxForFittingCmd3.Text);
+                    if (!int.TryParse(comboBoxForFittingCmd3.Text, out uint_led_value))
+                    {
+                        MessageBox.Show("录入次数必须是数字！");
+                        return;
+                    }
                     buf1[0] = (byte)uint_led_value;
                     txStr3 = FormatConvert.BytesToHexString(buf1);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
@@ -1514,14 +1538,14 @@ namespace @lock
         ==============================================================================*/
         //方法说明：
         //方法简述：开关门图片发送指令
-        private void lock_OpenThenCLose()
+        private async void lock_OpenThenCLose()
         {
             pictureBoxForLock.Image = global::@lock.Properties.Resources.开锁;
             pictureBoxForFittingLock.Image = global::@lock.Properties.Resources.开锁;
             my_PlaySound(@lock.Properties.Resources.开锁声音);
-            // Blocks the calling thread for 2 s. rxCmd_Handler calls this from the serial receive
-            // thread, so no data is read during the pause.
-            Thread.Sleep(2000);
+            // rxCmd_Handler calls this on the UI thread, so the 2 s pause is awaited and the open
+            // lock is drawn meanwhile.
+            await Task.Delay(2000);
             pictureBoxForLock.Image = global::@lock.Properties.Resources.关锁;
             pictureBoxForFittingLock.Image = global::@lock.Properties.Resources.关锁;
             my_PlaySound(@lock.Properties.Resources.关锁声音);
@@ -1693,7 +1717,7 @@ namespace @lock
             }
             if (rxStr.Contains("WR_SET_TIMER_AUTO_LOCK SUCCESS"))
             {
-                my_SetNotify("定时开锁");
+                my_SetNotify("定时自动落锁");
             }
             if (rxStr.Contains("WR_SET_HAND_LOCK SUCCESS"))
             {
@@ -2518,9 +2542,16 @@ namespace @lock
                 switch (stopBits)
                 {
                     case "0":
-                        // Setting StopBits.None throws ArgumentOutOfRangeException on SerialPort.
-                        // This line is not inside a try.
-                        Com.StopBits = StopBits.None;
+                        // SerialPort rejects StopBits.None, so the port is left closed.
+                        try
+                        {
+                            Com.StopBits = StopBits.None;
+                        }
+                        catch (ArgumentOutOfRangeException)
+                        {
+                            MessageBox.Show("串口不支持0位停止位！");
+                            return;
+                        }
                         break;
                     case "1":
                         Com.StopBits = StopBits.One;
@@ -2673,8 +2704,8 @@ namespace @lock
         //方法简述：串口数据接收处理
         private void com_DataReceived(object sender, SerialDataReceivedEventArgs e)//中途还有写入数据时会被强制再次调用，例如对时间分割的，数据一多，以至于报错容器为空
         {
-            // Turns off cross-thread checks globally so this serial thread can touch controls
-            // directly.
+            // Turns off cross-thread checks globally so this serial thread can read the selected
+            // tab. Controls and Log.txt are changed on the UI thread through Invoke.
             Control.CheckForIllegalCrossThreadCalls = false;//强制程序运行该函数,防止线程间的问题导致程序的启动失败
 
             if (e.EventType == SerialData.Eof)//收到EofChar时不处理
@@ -2708,10 +2739,10 @@ namespace @lock
                                     rxButter = new byte[len];
                                 }
                                 Array.Clear(rxButter, 0, rxButter.Length);
-                                // Read may return fewer than len bytes, and the handler still
-                                // receives len.
-                                Com.Read(rxButter, 0, len);
-                                rxCmd2_Handler(cmd, len, rxButter);
+                                // Read may return fewer than len bytes, so it is called until
+                                // the whole frame is in.
+                                for (int got = 0; got < len; got += Com.Read(rxButter, got, len - got)) { }
+                                Invoke((MethodInvoker)delegate { rxCmd2_Handler(cmd, len, rxButter); });
                                 string caseData = "66 AA 80 " + cmd.ToString("X2") + " " + lenH.ToString("X2") + " " + lenL.ToString("X2") + " " + FormatConvert.BytesToHexString(rxButter, 0, len);
                             }
                         }
@@ -2724,11 +2755,14 @@ namespace @lock
                 System.Threading.Thread.Sleep(50);//解决一些问题，例如返回指令长度比规定少（即数据接收不完整）
                 Array.Clear(rxButter, 0, rxButter.Length);
                 int bytesToRead = Com.BytesToRead;
-                my_SetToolStripStatusLabel(3, bytesToRead);
+                Invoke((MethodInvoker)delegate { my_SetToolStripStatusLabel(3, bytesToRead); });
                 // Reads as text using the port's encoding.
                 string caseData = Com.ReadExisting();
-                rxCmd_Handler(caseData);
-                log_write("[" + DateTime.Now.TimeOfDay.ToString().Substring(0, 12) + "] R：\r\n" + caseData);
+                Invoke((MethodInvoker)delegate
+                {
+                    rxCmd_Handler(caseData);
+                    log_write("[" + DateTime.Now.TimeOfDay.ToString().Substring(0, 12) + "] R：\r\n" + caseData);
+                });
             }
         }
         #endregion

@@ -30,7 +30,8 @@ namespace @lock.Tests
             Environment.CurrentDirectory = Folder;
             Configuration config = ConfigurationManager.OpenExeConfiguration(Application.ExecutablePath);
             config.AppSettings.Settings.Clear();
-            config.Save();
+            // Mono writes a cleared collection only in Full mode.
+            config.Save(ConfigurationSaveMode.Full);
             ConfigurationManager.RefreshSection("appSettings");
             closer.Tick += (s, e) =>
             {
@@ -65,6 +66,15 @@ namespace @lock.Tests
         protected static string Notice(MainForm form)
         {
             return Get<ToolStripStatusLabel>(form, "toolStripStatusLabelForNotify").Text;
+        }
+
+        /// <summary>Whether every change of the item's text from now on is made on this, the UI, thread.</summary>
+        protected static Func<bool> ChangedOnUiThread(ToolStripItem item)
+        {
+            int ui = Thread.CurrentThread.ManagedThreadId;
+            bool all = true;
+            item.TextChanged += (s, e) => all &= Thread.CurrentThread.ManagedThreadId == ui;
+            return () => all;
         }
 
         protected static string Config(string key)

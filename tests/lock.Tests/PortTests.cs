@@ -1,3 +1,4 @@
+using System.Configuration;
 using System.IO;
 using System.Linq;
 using System.Text;
@@ -67,6 +68,27 @@ namespace @lock.Tests
         }
 
         [Fact]
+        public void PortOpensWithTheSavedSettingsAndRefusesStopBitZero()
+        {
+            Configuration config = ConfigurationManager.OpenExeConfiguration(Application.ExecutablePath);
+            config.AppSettings.Settings.Add("comboBoxForBaudRate", "9600");
+            config.AppSettings.Settings.Add("comboBoxForStopBit", "2");
+            config.AppSettings.Settings.Add("comboBoxForDataBit", "7");
+            config.AppSettings.Settings.Add("comboBoxForParityCheck", "偶校验");
+            config.Save();
+            var form = StartWithBoard();
+            object port = Get<object>(form, "Com");
+            Assert.Equal("9600 Two 7 Even", string.Join(" ", new[] { "BaudRate", "StopBits", "DataBits", "Parity" }.Select(p => port.GetType().GetProperty(p).GetValue(port))));
+
+            Button button = Get<Button>(form, "buttonForComSwitch");
+            Get<ComboBox>(form, "comboBoxForStopBit").SelectedItem = "0";
+            button.PerformClick();
+            button.PerformClick();
+            Assert.False(PortIsOpen(form));
+            Assert.Equal(new[] { "串口不支持0位停止位！" }, Messages);
+        }
+
+        [Fact]
         public void LockTabSendsMenuFramesWithTypedPassword()
         {
             var form = StartWithBoard();
@@ -109,6 +131,7 @@ namespace @lock.Tests
         public void BoardLogLinesChangeTheNoticeAndGoToTheLog()
         {
             var form = StartWithBoard();
+            var onUiThread = ChangedOnUiThread(Get<ToolStripStatusLabel>(form, "toolStripStatusLabelForNotify"));
             BoardSays(Encoding.ASCII.GetBytes("[I] normal mode start\r\n"));
             WaitFor(() => Notice(form) == " 初始化完成");
             Assert.Equal(0, Get<TabControl>(form, "tabControl1").SelectedIndex);
@@ -118,6 +141,7 @@ namespace @lock.Tests
             WaitFor(() => File.ReadAllText("Log.txt").Contains("start advertising"));
             Assert.Contains("] R：\r\n[I] normal mode start", File.ReadAllText("Log.txt"));
             Assert.Equal(" R：46", Get<ToolStripStatusLabel>(form, "toolStripStatusLabelForRXCount").Text);
+            Assert.True(onUiThread());
         }
 
         [Fact]
@@ -125,6 +149,7 @@ namespace @lock.Tests
         {
             var form = StartWithBoard();
             ShowTab(form, "tabPage4");
+            var onUiThread = ChangedOnUiThread(Get<ToolStripStatusLabel>(form, "toolStripStatusLabelForNotify"));
             BoardSays(0x66, 0xAA, 0x80, 0x01, 0x00, 0x09, 1, 2, 3, 4, 5, 6, 7, 8, 0x00);
             WaitFor(() => Notice(form) == " PID设置成功");
 
@@ -134,6 +159,7 @@ namespace @lock.Tests
             BoardSays(0x66, 0xAA, 0x80, 0x03, 0x00, 0x09, 0, 0, 1, 2, 0, 0, 3, 4, 0x01);
             BoardSays(0x66, 0xAA, 0x80, 0x30, 0x00, 0x02, 0x00, 0x00);
             WaitFor(() => Notice(form) == " 恢复出厂设置成功");
+            Assert.True(onUiThread());
         }
     }
 }
