@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Collections.Specialized;
 using System.Configuration;
 using System.Diagnostics;
 using System.IO;
@@ -194,12 +195,12 @@ namespace @lock
         private string txCmdHead = "66 AA 00 F1 00 "; //创建串口指令头串
 
         //  数据初始化
-        private HashList txCmd1 = new HashList(); //创建txCmd1散列表
-        private HashList txCmd2 = new HashList(); //创建txCmd2散列表
-        private HashList textAndCmd = new HashList(); //创建textAndCmd散列表
-        private HashList txFittingCmd1 = new HashList(); //创建txFittingCmd1散列表
-        private HashList txFittingCmd2 = new HashList(); //创建txFittingCmd2散列表
-        private HashList textAndFittingCmd = new HashList(); //创建textAndFittingCmd散列表
+        private OrderedDictionary txCmd1 = new OrderedDictionary(); //创建txCmd1散列表
+        private OrderedDictionary txCmd2 = new OrderedDictionary(); //创建txCmd2散列表
+        private OrderedDictionary textAndCmd = new OrderedDictionary(); //创建textAndCmd散列表
+        private OrderedDictionary txFittingCmd1 = new OrderedDictionary(); //创建txFittingCmd1散列表
+        private OrderedDictionary txFittingCmd2 = new OrderedDictionary(); //创建txFittingCmd2散列表
+        private OrderedDictionary textAndFittingCmd = new OrderedDictionary(); //创建textAndFittingCmd散列表
 
         //  声音初始化
         private SpeechSynthesizer voice = new SpeechSynthesizer(); //创建语音合成器
