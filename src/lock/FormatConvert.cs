@@ -34,7 +34,7 @@ namespace @lock
 		    return BytesToString(HexStringToBytes(hexString));
 		}
 		//方法简述：十进制数字字符串转十六进制字符串
-		public static string String1ToString2(string string1)
+		public static string DecStringToHexString(string string1)
 		{
 		    // Non-numeric text throws. 0 gives an empty array, because TenToHex loops only while
 		    // the value is above 0.

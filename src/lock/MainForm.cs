@@ -206,7 +206,7 @@ namespace @lock
         private SpeechSynthesizer voice = new SpeechSynthesizer(); //创建语音合成器
 
         //  接受数据初始化
-        private byte[] rxButter = new byte[256];
+        private byte[] rxBuffer = new byte[256];
 
 
         public MainForm()
@@ -809,7 +809,7 @@ namespace @lock
                 {
                     // The typed decimal is turned into hex nibble bytes: "123" becomes 0x7B, which
                     // becomes bytes 07 0B.
-                    txStr3 = FormatConvert.String1ToString2(comboBoxForCmd3.Text);
+                    txStr3 = FormatConvert.DecStringToHexString(comboBoxForCmd3.Text);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
                 }
                 else if (comboBoxForCmd2.Text == "请在后面输入4进制密码" ||
@@ -819,20 +819,20 @@ namespace @lock
                     comboBoxForCmd2.Text == "请在后面输入8进制密码" ||
                     comboBoxForCmd2.Text == "请在后面输入9进制密码")
                 {
-                    txStr3 = FormatConvert.String1ToString2(comboBoxForCmd3.Text);
+                    txStr3 = FormatConvert.DecStringToHexString(comboBoxForCmd3.Text);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
                 }
                 else if (comboBoxForCmd2.Text == "请输入录入次数")
                 {
-                    int uint_led_value;
+                    int entry_count;
                     byte[] buf1 = new byte[1];
                     // The count is truncated to one byte.
-                    if (!int.TryParse(comboBoxForCmd3.Text, out uint_led_value))
+                    if (!int.TryParse(comboBoxForCmd3.Text, out entry_count))
                     {
                         MessageBox.Show("录入次数必须是数字！");
                         return;
                     }
-                    buf1[0] = (byte)uint_led_value;
+                    buf1[0] = (byte)entry_count;
                     txStr3 = FormatConvert.BytesToHexString(buf1);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
                 }
@@ -878,7 +878,7 @@ namespace @lock
             {
                 if (comboBoxForFittingCmd2.Text == "请在后面输入密码")
                 {
-                    txStr3 = FormatConvert.String1ToString2(comboBoxForFittingCmd3.Text);
+                    txStr3 = FormatConvert.DecStringToHexString(comboBoxForFittingCmd3.Text);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
                 }
                 else if (comboBoxForFittingCmd2.Text == "请在后面输入4进制密码" ||
@@ -888,19 +888,19 @@ namespace @lock
                     comboBoxForFittingCmd2.Text == "请在后面输入8进制密码" ||
                     comboBoxForFittingCmd2.Text == "请在后面输入9进制密码")
                 {
-                    txStr3 = FormatConvert.String1ToString2(comboBoxForFittingCmd3.Text);
+                    txStr3 = FormatConvert.DecStringToHexString(comboBoxForFittingCmd3.Text);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
                 }
                 else if (comboBoxForFittingCmd2.Text == "请输入录入次数")
                 {
-                    int uint_led_value;
+                    int entry_count;
                     byte[] buf1 = new byte[1];
-                    if (!int.TryParse(comboBoxForFittingCmd3.Text, out uint_led_value))
+                    if (!int.TryParse(comboBoxForFittingCmd3.Text, out entry_count))
                     {
                         MessageBox.Show("录入次数必须是数字！");
                         return;
                     }
-                    buf1[0] = (byte)uint_led_value;
+                    buf1[0] = (byte)entry_count;
                     txStr3 = FormatConvert.BytesToHexString(buf1);
                     cmd_data_length[0] += (byte)((txStr3.Length + 1) / 3);
                 }
@@ -1539,7 +1539,7 @@ namespace @lock
         ==============================================================================*/
         //方法说明：
         //方法简述：开关门图片发送指令
-        private async void lock_OpenThenCLose()
+        private async void lock_OpenThenClose()
         {
             pictureBoxForLock.Image = global::@lock.Properties.Resources.开锁;
             pictureBoxForFittingLock.Image = global::@lock.Properties.Resources.开锁;
@@ -1610,13 +1610,13 @@ namespace @lock
             }
             if (rxStr.Contains("lock_open_with_bt"))
             {
-                lock_OpenThenCLose();
+                lock_OpenThenClose();
                 my_SetNotify("手机开锁成功");
                 lock_Speak("手机开锁成功");
             }
             if (rxStr.Contains("lock_open_with_nopwd_remote"))
             {
-                lock_OpenThenCLose();
+                lock_OpenThenClose();
                 my_SetNotify("远程开锁成功");
                 lock_Speak("远程开锁成功");
             }
@@ -1624,7 +1624,7 @@ namespace @lock
             // branch once.
             if (rxStr.Contains("lock_open_with_master") || rxStr.Contains("with_master"))
             {
-                lock_OpenThenCLose();
+                lock_OpenThenClose();
                 my_SetNotify("主机开锁成功");
                 lock_Speak("主机开锁成功");
             }
@@ -1838,7 +1838,7 @@ namespace @lock
             //动态密码LOG
             if (rxStr.Contains("lock_open_with_dynamic_pwd_success"))
             {
-                lock_OpenThenCLose();
+                lock_OpenThenClose();
                 my_SetNotify("动态密码开锁成功");
                 lock_Speak("动态密码开锁成功");
                 //添加开锁记录上报
@@ -1852,7 +1852,7 @@ namespace @lock
             //离线密码LOG
             if (rxStr.Contains("lock_open_with_offline_pwd_success"))
             {
-                lock_OpenThenCLose();
+                lock_OpenThenClose();
                 my_SetNotify("离线密码开锁成功");
                 lock_Speak("离线密码开锁成功");
             }
@@ -1894,13 +1894,13 @@ namespace @lock
             }
             if (rxStr.Contains("open with common password success"))
             {
-                lock_OpenThenCLose();
+                lock_OpenThenClose();
                 my_SetNotify("普通密码开锁成功");
                 lock_Speak("普通密码开锁成功");
             }
             if (rxStr.Contains("open with temp password success"))
             {
-                lock_OpenThenCLose();
+                lock_OpenThenClose();
                 my_SetNotify("临时密码开锁成功");
                 lock_Speak("临时密码开锁成功");
             }
@@ -2397,42 +2397,41 @@ namespace @lock
         //方法简述：初始化串口界面的下拉菜单
         private void config_init()
         {
-            // The variable name is reused for every setting. Values are only applied when they are
-            // non-empty.
-            string portFromConfig = config_get("comboBoxForBaudRate");
-            if (portFromConfig != null && portFromConfig != "")
+            // Each saved value is applied only when it is non-empty.
+            string valueFromConfig = config_get("comboBoxForBaudRate");
+            if (valueFromConfig != null && valueFromConfig != "")
             {
-                comboBoxForBaudRate.Text = portFromConfig;
+                comboBoxForBaudRate.Text = valueFromConfig;
             }
 
-            portFromConfig = config_get("comboBoxForStopBit");
-            if (portFromConfig != null && portFromConfig != "")
+            valueFromConfig = config_get("comboBoxForStopBit");
+            if (valueFromConfig != null && valueFromConfig != "")
             {
-                comboBoxForStopBit.Text = portFromConfig;
+                comboBoxForStopBit.Text = valueFromConfig;
             }
 
-            portFromConfig = config_get("comboBoxForDataBit");
-            if (portFromConfig != null && portFromConfig != "")
+            valueFromConfig = config_get("comboBoxForDataBit");
+            if (valueFromConfig != null && valueFromConfig != "")
             {
-                comboBoxForDataBit.Text = portFromConfig;
+                comboBoxForDataBit.Text = valueFromConfig;
             }
 
-            portFromConfig = config_get("comboBoxForParityCheck");
-            if (portFromConfig != null && portFromConfig != "")
+            valueFromConfig = config_get("comboBoxForParityCheck");
+            if (valueFromConfig != null && valueFromConfig != "")
             {
-                comboBoxForParityCheck.Text = portFromConfig;
+                comboBoxForParityCheck.Text = valueFromConfig;
             }
 
-            portFromConfig = config_get("ToolStripComboBoxForSoundSwitch");
-            if (portFromConfig != null && portFromConfig != "")
+            valueFromConfig = config_get("ToolStripComboBoxForSoundSwitch");
+            if (valueFromConfig != null && valueFromConfig != "")
             {
-                toolStripComboBoxForSoundSwitch.Text = portFromConfig;
+                toolStripComboBoxForSoundSwitch.Text = valueFromConfig;
             }
 
-            portFromConfig = config_get("ToolStripMenuItemForComSetting");
-            if (portFromConfig != null && portFromConfig != "")
+            valueFromConfig = config_get("ToolStripMenuItemForComSetting");
+            if (valueFromConfig != null && valueFromConfig != "")
             {
-                if(portFromConfig.Equals("true"))
+                if(valueFromConfig.Equals("true"))
                 {
                     splitContainer1.Panel1Collapsed = true;
                 }
@@ -2690,13 +2689,13 @@ namespace @lock
             byte[] Sendbuffer = FormatConvert.HexStringToBytes(strToSend);
             my_SetToolStripStatusLabel(2, Sendbuffer.Length);//界面（业务）显示界面（业务）s2（发送计数）显示
 
-            byte[] checksum = new byte[Sendbuffer.Length + 1];
+            byte[] frameWithCheckSum = new byte[Sendbuffer.Length + 1];
             // Checksum is the 8-bit wrap-around sum of all frame bytes including 66 AA; it goes at
             // the end.
-            checksum[Sendbuffer.Length] = MyCheck.SumCheck8(Sendbuffer, Sendbuffer.Length);
-            Array.Copy(Sendbuffer, checksum, Sendbuffer.Length);
-            Com.Write(checksum, 0, checksum.Length);//向串口写数据
-            log_write("[" + DateTime.Now.TimeOfDay.ToString().Substring(0, 12) + "] T：" + FormatConvert.BytesToHexString(checksum));
+            frameWithCheckSum[Sendbuffer.Length] = MyCheck.SumCheck8(Sendbuffer, Sendbuffer.Length);
+            Array.Copy(Sendbuffer, frameWithCheckSum, Sendbuffer.Length);
+            Com.Write(frameWithCheckSum, 0, frameWithCheckSum.Length);//向串口写数据
+            log_write("[" + DateTime.Now.TimeOfDay.ToString().Substring(0, 12) + "] T：" + FormatConvert.BytesToHexString(frameWithCheckSum));
         }
         #endregion
 
@@ -2735,16 +2734,16 @@ namespace @lock
                                 byte lenL = (byte)Com.ReadByte();
                                 // Big-endian length; for example 00 09 gives 9.
                                 int len = (lenH << 8) + lenL;
-                                if (len > rxButter.Length)
+                                if (len > rxBuffer.Length)
                                 {
-                                    rxButter = new byte[len];
+                                    rxBuffer = new byte[len];
                                 }
-                                Array.Clear(rxButter, 0, rxButter.Length);
+                                Array.Clear(rxBuffer, 0, rxBuffer.Length);
                                 // Read may return fewer than len bytes, so it is called until
                                 // the whole frame is in.
-                                for (int got = 0; got < len; got += Com.Read(rxButter, got, len - got)) { }
-                                Invoke((MethodInvoker)delegate { rxCmd2_Handler(cmd, len, rxButter); });
-                                string caseData = "66 AA 80 " + cmd.ToString("X2") + " " + lenH.ToString("X2") + " " + lenL.ToString("X2") + " " + FormatConvert.BytesToHexString(rxButter, 0, len);
+                                for (int got = 0; got < len; got += Com.Read(rxBuffer, got, len - got)) { }
+                                Invoke((MethodInvoker)delegate { rxCmd2_Handler(cmd, len, rxBuffer); });
+                                string caseData = "66 AA 80 " + cmd.ToString("X2") + " " + lenH.ToString("X2") + " " + lenL.ToString("X2") + " " + FormatConvert.BytesToHexString(rxBuffer, 0, len);
                             }
                         }
                     }
@@ -2754,7 +2753,7 @@ namespace @lock
             { 
                 // Waits 50 ms so more of the log line arrives before ReadExisting.
                 System.Threading.Thread.Sleep(50);//解决一些问题，例如返回指令长度比规定少（即数据接收不完整）
-                Array.Clear(rxButter, 0, rxButter.Length);
+                Array.Clear(rxBuffer, 0, rxBuffer.Length);
                 int bytesToRead = Com.BytesToRead;
                 Invoke((MethodInvoker)delegate { my_SetToolStripStatusLabel(3, bytesToRead); });
                 // Reads as text using the port's encoding.
