@@ -115,9 +115,7 @@ namespace @lock
 		//方法简述：由二进制字符串>整型字符串
 		public static string HexStringToString(string hexString, int toBase)
 		{
-            int buffer = Convert.ToInt32(hexString, 16);
-            string byteString = Convert.ToString(buffer, toBase);
-            return byteString;
+            return Convert.ToString(Convert.ToInt32(hexString, 16), toBase);
 		}
 		//方法简述：整数：整型数据>二进制数据
 		public static byte[] IntToBytes(int value)
@@ -130,21 +128,17 @@ namespace @lock
             // Reads the decimal digits of value as a number in fromBase; for example 10 with base
             // 16 gives 16, then "10".
             int buffer = Convert.ToInt32(Convert.ToString(value, 10), fromBase); //换基底
-            string hexString = buffer.ToString("X2");
-            return hexString;
+            return buffer.ToString("X2");
 		}
 		//方法简述：整数<整型字符串(10进制或16进制)
 		public static string StringToString(string numberString, int fromBase)
 		{
-            int buffer = Convert.ToInt32(numberString, fromBase);
-            string hexString = buffer.ToString("X2");
-            return hexString;
+            return Convert.ToInt32(numberString, fromBase).ToString("X2");
 		}
 		//方法简述：整形数据>整型字符串
 		public static string IntToString(int number, int toBase)
 		{
-			string s = Convert.ToString(number, toBase);
-			return s;
+			return Convert.ToString(number, toBase);
 		}
 		//方法简述：整形数据<整型字符串
 		public static int StringToInt(string s)

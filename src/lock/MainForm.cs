@@ -22,8 +22,7 @@ namespace @lock
     {
         /// <summary>
         /// Names of WMI classes; MulGetHardwareInfo puts the member name straight into the query
-        /// text, so each name must match a WMI class exactly. Only Win32_PnPEntity is queried in
-        /// the shown code.
+        /// text, so each name must match a WMI class exactly. Only Win32_PnPEntity is queried.
         /// </summary>
         enum HardwareEnum
         {
@@ -184,7 +183,7 @@ namespace @lock
         /// </summary>
         private UInt16 g_EventFlag = 0b111; //g_EventFlag由3位组成，标志在第一位【bit0】代表A值标志，第二位【bit1】代表B值标志，第三位【bit2】代表C值标志
         /// <summary>
-        /// Same bit layout as g_SpaceFlag's partner above, but it guards the space-formatting pass,
+        /// Same bit layout as g_EventFlag above, but it guards the space-formatting pass,
         /// which rewrites the box's own Text and would otherwise run TextChanged again.
         /// </summary>
         private UInt16 g_SpaceFlag = 0b111; //g_SpaceFlag由3位组成，标志在第一位【bit0】代表A值标志，第二位【bit1】代表B值标志，第三位【bit2】代表C值标志
@@ -404,7 +403,6 @@ namespace @lock
             // The saved value is the new collapsed state, and config_init restores it at startup.
             splitContainer1.Panel1Collapsed = !(splitContainer1.Panel1Collapsed);
 
-            ToolStripMenuItem toolStripMenuItem = (ToolStripMenuItem)sender;
             if (splitContainer1.Panel1Collapsed)
             {
                 config_set("ToolStripMenuItemForComSetting", "true");
@@ -448,23 +446,23 @@ namespace @lock
     #region //二级菜单相关响应
         private void ToolStripMenuItemForCalculater_Click(object sender, EventArgs e)
         {
-            System.Diagnostics.ProcessStartInfo Info =
-                new System.Diagnostics.ProcessStartInfo()
+            ProcessStartInfo Info =
+                new ProcessStartInfo()
                 {
                     FileName = "calc.exe "
                 };
-            System.Diagnostics.Process.Start(Info);
+            Process.Start(Info);
         }
 
         private void ToolStripMenuItemForNote_Click(object sender, EventArgs e)
         {
-            System.Diagnostics.ProcessStartInfo Info =
-                new System.Diagnostics.ProcessStartInfo()
+            ProcessStartInfo Info =
+                new ProcessStartInfo()
                 {
                     FileName = "notepad.exe "
                 };
 
-            System.Diagnostics.Process.Start(Info);
+            Process.Start(Info);
         }
     #endregion
         #endregion
@@ -775,7 +773,7 @@ namespace @lock
             {
                 // A new player per call. Play is asynchronous, so a new sound may cut off the
                 // previous one.
-                SoundPlayer myplayer = new System.Media.SoundPlayer();
+                SoundPlayer myplayer = new SoundPlayer();
                 myplayer.Stream = soundStream;
                 myplayer.Load();
                 myplayer.Play();
@@ -2003,13 +2001,13 @@ namespace @lock
         {
             switch (buf[0])
             {
-                case (byte)0x40:
+                case 0x40:
                     if(buf[4] == 3)
                         my_SetNotify("上线");
                     else if(buf[4] == 2)
                         my_SetNotify("下线");
                     break;
-                case (byte)0x41:
+                case 0x41:
                     // The DP bytes after the sub-type: dp id, type, length, value.
                     tuya_ble_dp_parser(buf.Skip(1).ToArray(), 0);
                     break;
@@ -2025,14 +2023,14 @@ namespace @lock
             Array.Copy(g_dp_rsp, buf, size);
             switch (buf[0])
             {
-                case (byte)0x01:
-                case (byte)0x02:
-                case (byte)0x03:
+                case 0x01:
+                case 0x02:
+                case 0x03:
                     break;
-                case (byte)0x04:
-                case (byte)0x05:
+                case 0x04:
+                case 0x05:
                     break;
-                case (byte)0x06:
+                case 0x06:
                     open_with_bt_handler(buf);//门锁蓝牙开锁（通知APP是否开锁成功）指令
                     break;
                 default:
@@ -2389,7 +2387,7 @@ namespace @lock
             {
                 if (key == strKey)
                 {
-                    return cfa.AppSettings.Settings[strKey].Value.ToString();//获取存在的用于修改的属性
+                    return cfa.AppSettings.Settings[strKey].Value;//获取存在的用于修改的属性
                 }
             }
             return null;
@@ -2468,17 +2466,12 @@ namespace @lock
                             strs.Add(hardInfo.Properties[propKey].Value.ToString());
                         }
                     }
-                    searcher.Dispose();
                 }
                 return strs.ToArray();
             }
             catch
             {
                 return null;
-            }
-            finally
-            {
-                strs = null;
             }
         }
         //方法简述：获取并修改winform窗体的comboBox的下拉菜单，返回标志（false：没有可用串口，true：存在可用串口）
@@ -2743,7 +2736,6 @@ namespace @lock
                                 // the whole frame is in.
                                 for (int got = 0; got < len; got += Com.Read(rxBuffer, got, len - got)) { }
                                 Invoke((MethodInvoker)delegate { rxCmd2_Handler(cmd, len, rxBuffer); });
-                                string caseData = "66 AA 80 " + cmd.ToString("X2") + " " + lenH.ToString("X2") + " " + lenL.ToString("X2") + " " + FormatConvert.BytesToHexString(rxBuffer, 0, len);
                             }
                         }
                     }
@@ -2752,7 +2744,7 @@ namespace @lock
             else//如果不在设备（测试）页面则按照既有串口指令格式解析数据
             { 
                 // Waits 50 ms so more of the log line arrives before ReadExisting.
-                System.Threading.Thread.Sleep(50);//解决一些问题，例如返回指令长度比规定少（即数据接收不完整）
+                Thread.Sleep(50);//解决一些问题，例如返回指令长度比规定少（即数据接收不完整）
                 Array.Clear(rxBuffer, 0, rxBuffer.Length);
                 int bytesToRead = Com.BytesToRead;
                 Invoke((MethodInvoker)delegate { my_SetToolStripStatusLabel(3, bytesToRead); });

@@ -7,7 +7,7 @@ using Xunit;
 
 namespace @lock.Tests
 {
-    /// <summary>The jobs that talk to the board over COM3, one end of a socat pair.</summary>
+    /// <summary>What the program does over COM3, one end of a socat pair.</summary>
     public class PortTests : MainFormFixture
     {
         MainForm StartWithBoard()

@@ -6,7 +6,7 @@ using Xunit;
 
 namespace @lock.Tests
 {
-    /// <summary>The jobs that need no port: tool tab, Log menu, settings and the command menus.</summary>
+    /// <summary>What needs no port: tool tab, Log menu, settings and the command menus.</summary>
     public class ToolTests : MainFormFixture
     {
         [Fact]
